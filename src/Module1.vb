@@ -8,6 +8,12 @@ Module Module1
     Public userQx As String
     Public logineduser As String
     Public myLoginfrm As New login
+    Public Sub Main()
+        myLoginfrm.ShowDialog()
+        If islogin Then
+            Application.Run(New Mainform)
+        End If
+    End Sub
     Public Class DataBase
         Implements IDisposable
         Private oledbConn As System.Data.OleDb.OleDbConnection = Nothing

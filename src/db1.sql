@@ -1,0 +1,16 @@
+create table shouru (sid integer primary key autoincrement, SRname text, Sclass text, Sdetail text, Samount numeric, Sdata date default (date('now','localtime')));
+create table zhichu (zid integer primary key autoincrement, zname text, zclass text, zdetail text, zamount numeric, zdata date default (date('now','localtime')));
+create table sclass (sclass text);
+create table zclass (zclass text);
+create table SysUser (id integer primary key autoincrement, SysUserName text, SysPassWord text, QX text);
+create table qx (qxname text, qx integer);
+insert into qx values ('管理员', 1);
+insert into qx values ('普通用户', 2);
+insert into SysUser (SysUserName, SysPassWord, QX) values ('admin', '21232f297a57a5a743894ae4a801fc3', '管理员');
+insert into sclass values ('工资');
+insert into sclass values ('奖金');
+insert into sclass values ('其他收入');
+insert into zclass values ('饮食');
+insert into zclass values ('住房');
+insert into zclass values ('交通');
+insert into zclass values ('其他支出');
