@@ -67,7 +67,7 @@ Module Module1
             Dim i As Integer
             Dim md5str As String
             Dim temp(), pwdBytes() As Byte
-            temp = New ASCIIEncoding().GetBytes(strSource)
+            temp = New UTF8Encoding().GetBytes(strSource)
             pwdBytes = CType(CryptoConfig.CreateFromName("MD5"), HashAlgorithm).ComputeHash(temp)
             Select Case Code
                 Case 16

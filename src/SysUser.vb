@@ -223,8 +223,8 @@ Public Class SysUser
     End Sub
 
     Public Shared Function MD5(ByVal strSource As String, ByVal Code As Short) As String
-        '将传递字符串转成ASC码保存到字节数组里
-        Dim buf As Byte() = (New System.Text.ASCIIEncoding).GetBytes(strSource)
+        '将传递字符串转成UTF-8编码保存到字节数组里
+        Dim buf As Byte() = (New System.Text.UTF8Encoding).GetBytes(strSource)
 
         Dim hash As Byte()
         Dim i As Integer

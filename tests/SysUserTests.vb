@@ -5,7 +5,7 @@ Public Class SysUserTests
         Dim f As New SysUser
         f.Show()
         f.txtname.Text = "bob"
-        f.txtPWD.Text = "pw"
+        f.txtPWD.Text = "密码"
         f.QX.SelectedIndex = 1
         Press(f, "添加")
         ClickRow(f.DataGrid1, 1)
@@ -27,7 +27,7 @@ Public Class SysUserTests
     Public Sub ListAddPickDelete()
         Dim f As SysUser = AddBob()
         Assert.Equal(2, f.QX.Items.Count)
-        Assert.Equal("bob,普通用户," & DataBase.MD5("pw", 32), Bob())
+        Assert.Equal("bob,普通用户," & DataBase.MD5("密码", 32), Bob())
         Assert.Equal({"2", "bob", "", "普通用户"}, {f.bianhao.Text, f.txtname.Text, f.txtPWD.Text, f.QX.Text})
 
         Assert.Equal({"删除成功！"}, New Dialogs(Sub() Press(f, "删除")).Messages)
@@ -42,14 +42,15 @@ Public Class SysUserTests
         f.txtname.Text = "bobby"
         f.txtPWD.Text = "new"
         f.QX.SelectedIndex = 0
-        Dim wrong As New Dialogs(Sub() Press(f, "保存"), OldPassword("bad"))
+        ' Another password of as many Chinese characters is still a wrong one.
+        Dim wrong As New Dialogs(Sub() Press(f, "保存"), OldPassword("你好"))
         Assert.Equal({"密码不正确"}, wrong.Messages)
-        Assert.Equal("bob,普通用户," & DataBase.MD5("pw", 32), Bob())
+        Assert.Equal("bob,普通用户," & DataBase.MD5("密码", 32), Bob())
 
         Dim closed As New Dialogs(Sub() Press(f, "保存"))
         Assert.Equal({"密码不正确"}, closed.Messages)
 
-        Dim right As New Dialogs(Sub() Press(f, "保存"), OldPassword("pw"))
+        Dim right As New Dialogs(Sub() Press(f, "保存"), OldPassword("密码"))
         Assert.Equal({"保存成功!"}, right.Messages)
         Assert.Equal("bobby,管理员," & DataBase.MD5("new", 32), Bob())
     End Sub
