@@ -42,6 +42,7 @@ Module Module1
         Public Sub Close()
             If Not (oledbConn Is Nothing) Then
                 oledbConn.Close()
+                oledbConn = Nothing
             End If
         End Sub
         Public Function RunSelectSQL(ByVal sSQLString As String) As System.Data.DataView

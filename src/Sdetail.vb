@@ -137,6 +137,7 @@ Partial Public Class Sdetail
         Dim mydbs As New DataBase
         Dim dvs As New DataView
         dvs = mydbs.RunSelectSQL(sqlstr)
+        mydbs.Dispose()
         ' This check runs on a separate connection, so an empty table stops the delete before
         ' any row is read from the grid.
         If dvs.Count < 1 Then
@@ -156,6 +157,8 @@ Partial Public Class Sdetail
             MsgBox("执行程序时出现错误。错误编号：00015")
             Exit Sub
         End Try
+        mydbdel.Dispose()
+        bianhao.Text = ""
         mydb.Close()
         mydb.Dispose()
         reload()
@@ -172,8 +175,8 @@ Partial Public Class Sdetail
         sqlstr = sqlstr & "samount = '" & samount.Text.ToString.Trim.Replace("'", "''") & " '"
         sqlstr = sqlstr & "where sid=" & bianhao.Text
 
-        ' bianhao is read-only and filled only by a grid click. Add and save clear it, so a
-        ' save after either of them needs a fresh row selection.
+        ' bianhao is read-only and filled only by a grid click. Add, save and delete clear it, so
+        ' a save after any of them needs a fresh row selection.
         If bianhao.Text = "" Then
             MsgBox("你没有选择要修改的行！")
             Exit Sub
@@ -244,7 +247,10 @@ Partial Public Class Sdetail
         ' This is a fresh query, so the report receives the database's own column names, not
         ' the headers renamed for the grid.
         ds = mydb.RunSelectSqlReTable(sql)
+        mydb.Close()
+        mydb.Dispose()
         myform = New Form1(ds, "meREPORTsDetail.rpt")
         myform.ShowDialog()
+        myform.Dispose()
     End Sub
 End Class

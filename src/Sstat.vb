@@ -84,6 +84,7 @@ Public Class Sstat
             RstZcgl = mydb.RunSelectSqlReTable(comZcgl)
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         End Try
         Dim vSrsgl As Double
         Dim vZcgl As Double
@@ -132,6 +133,7 @@ Public Class Sstat
             RstZcgl = mydb.RunSelectSqlReTable(comZcgl)
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         End Try
         Dim vSrsgl As Double
         Dim vZcgl As Double
@@ -176,6 +178,7 @@ Public Class Sstat
             RstZcgl = mydb.RunSelectSqlReTable(comZcgl)
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         End Try
         Dim vSrsgl As Double
         Dim vZcgl As Double
@@ -226,6 +229,7 @@ Public Class Sstat
             myrst = mydb.RunSelectSqlReTable(strsql)
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         End Try
         '---Chart5 的X 轴赋值
 

@@ -126,6 +126,7 @@ Public Class Zdetail
         Dim tmydatabase As New DataBase
         Dim tmydataview As New DataView
         tmydataview = tmydatabase.RunSelectSQL(sqlstr)
+        tmydatabase.Dispose()
         If tmydataview.Count < 1 Then
             MsgBox("已经没有数据可以删除了。错误代码：00014")
             Exit Sub
@@ -141,6 +142,8 @@ Public Class Zdetail
             MsgBox("执行程序时出现错误。错误编号：00015")
             Exit Sub
         End Try
+        mydatabase.Dispose()
+        bianhao.Text = ""
         mydb.Close()
         mydb.Dispose()
         reload()
@@ -215,10 +218,13 @@ Public Class Zdetail
         Dim mytable As New DataTable
         Dim mysql As String = "select * from zhichu"
         mytable = mydb.RunSelectSqlReTable(mysql)
+        mydb.Close()
+        mydb.Dispose()
         ' The report file name and the full expense table are passed together to the report
         ' window.
         Dim mystr As String = "meREPORTzDetail.rpt"
         Dim myreport As New Form1(mytable, mystr)
         myreport.ShowDialog()
+        myreport.Dispose()
     End Sub
 End Class
