@@ -11,7 +11,7 @@ Public Class SysUser
 
     Dim mydb As New DataBase
 
-    Private Sub Sdetail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SysUser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '加载 Dgrid 
         Dim tsql As String
         Dim tdata As DataView

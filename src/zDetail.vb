@@ -10,7 +10,7 @@ Public Class Zdetail
     End Sub
 
     Dim mydb As New DataBase
-    Private Sub Sdetail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Zdetail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim mysql As String = "select * from zhichu"
         Dim mydataview As New DataView
         Try
