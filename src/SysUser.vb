@@ -28,12 +28,12 @@ Public Class SysUser
         tdata.Table.Columns(2).ColumnName = "权限"
         DataGrid1.DataSource = tdata
 
-        Dim kk As String
+        Dim qxsql As String
         Dim qxdata As DataView
-        kk = "select qxname,qx from qx"
+        qxsql = "select qxname,qx from qx"
         qxdata = New DataView
         Try
-            qxdata = mydb.RunSelectSQL(kk)
+            qxdata = mydb.RunSelectSQL(qxsql)
         Catch ex As Exception
             MsgBox("执行程序时出现错误。错误编号：00051")
             Exit Sub
@@ -74,12 +74,12 @@ Public Class SysUser
         tdata.Table.Columns(2).ColumnName = "权限"
         DataGrid1.DataSource = tdata
 
-        Dim kk As String
+        Dim qxsql As String
         Dim qxdata As DataView
-        kk = "select qxname,qx from qx"
+        qxsql = "select qxname,qx from qx"
         qxdata = New DataView
         Try
-            qxdata = mydb.RunSelectSQL(kk)
+            qxdata = mydb.RunSelectSQL(qxsql)
         Catch ex As Exception
             MsgBox("执行程序时出现错误。错误编号：00051")
             Exit Sub
@@ -135,11 +135,11 @@ Public Class SysUser
             MsgBox("已经没有数据可以删除了。错误代码：00053")
             Exit Sub
         End If
-        Dim test As String
-        test = "delete from sysuser where id =" & DataGrid1.Item(DataGrid1.CurrentCell.RowNumber, 0)
-        Dim st As New DataBase
+        Dim deletestr As String
+        deletestr = "delete from sysuser where id =" & DataGrid1.Item(DataGrid1.CurrentCell.RowNumber, 0)
+        Dim mydbdel As New DataBase
         Try
-            st.RunDelOrInsSQL(test)
+            mydbdel.RunDelOrInsSQL(deletestr)
             MsgBox("删除成功！")
         Catch ex As Exception
             MsgBox("执行程序时出现错误。错误编号：00054")
